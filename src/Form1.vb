@@ -44,8 +44,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Image.Save without a format writes the image's own format, so the chosen extension does not
-    ''' change the file type.
+    ''' Saves the image in the format of the filter chosen in the dialog (PNG, JPEG or BMP).
     ''' </summary>
     Private Sub btrnSalvarQRCode_Click(sender As Object, e As EventArgs) Handles btrnSalvarQRCode.Click
         ' Salva QRCode
@@ -69,7 +68,7 @@ Public Class Form1
                 ' Mostra a janela
                 If saveFile.ShowDialog() = DialogResult.OK Then
                     ' Salva imagem
-                    picImagem.Image.Save(saveFile.FileName)
+                    picImagem.Image.Save(saveFile.FileName, Choose(saveFile.FilterIndex, Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp))
                 End If
             Catch ex As Exception
                 MessageBox.Show("Erro : " + ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -27,18 +27,20 @@ Public Class Form1Tests
     End Function
 
     ' Presses a button and answers, as a user would, each dialog that it opens: the file dialog
-    ' gets the file name once and is accepted; any other has its caption kept and is closed.
-    Private Sub Press(button As String, Optional fileName As String = Nothing)
+    ' gets the file name and, unless it is 0, the filter (1 = first) once and is accepted; any other
+    ' has its caption kept and is closed.
+    Private Sub Press(button As String, Optional fileName As String = Nothing, Optional filter As Integer = 0)
         Using answer As New Timer With {.Interval = 100}
             AddHandler answer.Tick,
                 Sub()
                     Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f IsNot form)
                     If dialog Is Nothing Then Return
-                    Dim box = FileNameBox(dialog)
+                    Dim box = FindBox(dialog, ComboBoxStyle.DropDown)
                     If fileName Is Nothing OrElse box Is Nothing Then
                         caption = dialog.Text
                         dialog.Close()
                     Else
+                        If filter > 0 Then FindBox(dialog, ComboBoxStyle.DropDownList).SelectedIndex = filter - 1
                         box.Text = fileName
                         fileName = Nothing
                         ' Accepted after this tick, so that the timer still answers a box it opens.
@@ -50,11 +52,12 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    Private Function FileNameBox(parent As Control) As ComboBox
+    ' The dialog's file name box is its DropDown combo box, its filter box the DropDownList one.
+    Private Function FindBox(parent As Control, style As ComboBoxStyle) As ComboBox
         For Each child As Control In parent.Controls
             Dim box = TryCast(child, ComboBox)
-            If box IsNot Nothing AndAlso box.DropDownStyle = ComboBoxStyle.DropDown Then Return box
-            box = FileNameBox(child)
+            If box IsNot Nothing AndAlso box.DropDownStyle = style Then Return box
+            box = FindBox(child, style)
             If box IsNot Nothing Then Return box
         Next
         Return Nothing
@@ -65,10 +68,10 @@ Public Class Form1Tests
         Press("btnGerarQRCode")
     End Sub
 
-    Private Function Salvo(texto As String) As String
-        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".png")
+    Private Function Salvo(texto As String, Optional extension As String = ".png", Optional filter As Integer = 1) As String
+        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & extension)
         Gerar(texto)
-        Press("btrnSalvarQRCode", file)
+        Press("btrnSalvarQRCode", file, filter)
         Return file
     End Function
 
@@ -89,6 +92,10 @@ Public Class Form1Tests
 
         Using saved As New Bitmap(file)
             Assert.Equal("salvo no disco", New QRCodeDecoder().Decode(New QRCodeBitmapImage(saved)))
+        End Using
+        ' The JPEG filter writes a JPEG file.
+        Using saved As New Bitmap(Salvo("salvo em JPEG", ".jpg", 2))
+            Assert.Equal(Imaging.ImageFormat.Jpeg, saved.RawFormat)
         End Using
     End Sub
 
