@@ -19,12 +19,9 @@ Public Class Form1
                 ' Cria uma instancia da classe QRCodeEncoder
                 Dim encoder As New QRCodeEncoder()
 
-                ' Whitespace-only text was rejected above; other text is encoded as typed.
-                Dim texto As String = txtUrl.Text
-
                 'Atribui o conteudo gerado na útil a variável 
                 'img
-                Dim img = encoder.Encode(texto)
+                Dim img = encoder.Encode(txtUrl.Text)
 
                 ' Returns to the normal size so decoded text from a previous read is no longer
                 ' shown.
